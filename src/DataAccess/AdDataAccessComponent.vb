@@ -18,7 +18,8 @@ Public NotInheritable Class AdDataAccessComponent
 
     ''' <summary>
     ''' Runs the stored procedure with the list's entries as its parameters (the entry "@x" is
-    ''' the parameter x) and writes the procedure's output values back into the list.
+    ''' the parameter x; one the list lacks is NULL) and writes the procedure's output values
+    ''' back into the list.
     ''' </summary>
     Public Shared Function Execute(ByVal options As AdDataAccessOptions) As DataSet
         Dim ds As New DataSet()
@@ -30,7 +31,7 @@ Public NotInheritable Class AdDataAccessComponent
             MySqlCommandBuilder.DeriveParameters(command)
             For Each parameter As MySqlParameter In command.Parameters
                 Dim value As Object = Nothing
-                paramList.TryGetValue("@" & parameter.ParameterName.TrimStart("@"c), value)
+                paramList.TryGetValue(parameter.ParameterName, value)
                 parameter.Value = If(value, DBNull.Value)
             Next
             Using adapter As New MySqlDataAdapter(command)
@@ -38,7 +39,7 @@ Public NotInheritable Class AdDataAccessComponent
             End Using
             For Each parameter As MySqlParameter In command.Parameters
                 If parameter.Direction <> ParameterDirection.Input Then
-                    paramList("@" & parameter.ParameterName.TrimStart("@"c)) = parameter.Value
+                    paramList(parameter.ParameterName) = parameter.Value
                 End If
             Next
         End Using
