@@ -33,6 +33,13 @@ Public Class StandingInstructionPageTests
         Return page
     End Function
 
+    Private Shared Function CancelFromDecember20(ByVal id As String) As PageClient
+        Dim page = PickInstruction(id)
+        page.Inputs("uxStopExeDate$uxDate") = CStr(New Date(2026, 12, 20))
+        page.Click("uxCancelSI")
+        Return page
+    End Function
+
     Private Shared Sub FillNewInstruction(ByVal page As PageClient)
         page.Inputs("uxDebitAccNo") = "1002"
         page.Inputs("uxCreditAccNo") = "55555"
@@ -87,8 +94,8 @@ Public Class StandingInstructionPageTests
         Assert.Equal({"2027-01-31", "2027-02-28", "2027-03-31"},
                      Column("SELECT DATE_FORMAT(s.ScheduleExecutionDate, '%Y-%m-%d') FROM StandingInstruction i" &
                             " JOIN StandingInstructionSchedule s ON s.StandingInstructionId = i.StandingInstructionId" &
-                            " WHERE i.ClientId = 501 AND i.DebitAccountNo = @p0 AND i.Remarks = @p1 AND s.Status = 'Pending'" &
-                            " ORDER BY s.SerialNumber", "000000000001002", "School fees"))
+                            " WHERE i.ClientId = @p0 AND i.DebitAccountNo = @p1 AND i.Remarks = @p2 AND s.Status = @p3" &
+                            " ORDER BY s.SerialNumber", 501, "000000000001002", "School fees", "Pending"))
     End Sub
 
     <Fact>
@@ -139,9 +146,7 @@ Public Class StandingInstructionPageTests
 
     <Fact>
     Public Sub CancellingStopsTheExecutionsFromTheStopDate()
-        Dim page = PickInstruction("2")
-        page.Inputs("uxStopExeDate$uxDate") = CStr(New Date(2026, 12, 20))
-        page.Click("uxCancelSI")
+        Dim page = CancelFromDecember20("2")
 
         Assert.Equal({"SI Cancel successfully."}, page.Alerts())
         Assert.Equal({"Success", "Success", "Pending", "Cancelled", "Cancelled", "Cancelled", "Cancelled", "Cancelled"},
@@ -150,12 +155,10 @@ Public Class StandingInstructionPageTests
 
     <Fact>
     Public Sub CancellingIsRefusedWhileAnExecutionIsInProcess()
-        Dim page = PickInstruction("1")
-        page.Inputs("uxStopExeDate$uxDate") = CStr(New Date(2026, 12, 20))
-        page.Click("uxCancelSI")
+        Dim page = CancelFromDecember20("1")
 
         Assert.Equal({"SI is in Process, can not be cancel."}, page.Alerts())
-        Assert.Empty(Column("SELECT Status FROM StandingInstructionSchedule WHERE StandingInstructionId = @p0 AND Status = 'Cancelled'", 1))
+        Assert.Empty(Column("SELECT Status FROM StandingInstructionSchedule WHERE StandingInstructionId = @p0 AND Status = @p1", 1, "Cancelled"))
     End Sub
 
     <Fact>
