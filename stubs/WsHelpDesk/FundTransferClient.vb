@@ -101,7 +101,7 @@ Namespace MelleLio.WsHelpDesk.Proxy
             Dim ds As New DataSet()
             WsDatabase.Fill(ds, "StandingInstruction", WsDatabase.Command(connection,
                 "SELECT StandingInstructionId, CreditAccountNo, CreditAccountName, ExecutionDate, ExecutionPeriod," &
-                " ExecutionFrequency, TransferAmount, Remarks, DebitAccountNo, StopDate FROM StandingInstruction" &
+                " ExecutionFrequency, TransferAmount, Remarks, DebitAccountNo FROM StandingInstruction" &
                 " WHERE StandingInstructionId = @id AND ClientId = @clientId", "@id", id, "@clientId", clientId))
             WsDatabase.Fill(ds, "Schedule", WsDatabase.Command(connection,
                 "SELECT s.SerialNumber, s.ScheduleExecutionDate, s.ExecutedFlag, s.CreditTransactionId, s.DebitTransactionId, s.Status" &
