@@ -130,14 +130,15 @@ Partial Public Class StandingInstruction
             Dim ds As DataSet = ws.SaveLoadSI(uxDebitAccNo.SelectedItem.Text.Split("-"c)(BankingConstants.IndexZero), uxCreditAccNo.Text, uxAccHolderName.Text, CDate(uxExecutionDate.Text), CInt(uxExecutionFeq.SelectedValue), CInt(uxExecutionPeriod.Text), CDec(uxTrasferAmount.Text), uxRemark.Text, SessionHelper.User.UserId, BankingConstants.IndexZero, Date.MinValue, BankingConstants.IndexOne)
             ' The execution schedule comes back in the second table of the result.
             If Not ds Is Nothing AndAlso ds.Tables.Count > 0 AndAlso ds.Tables(1).Rows.Count > 0 Then
+                ' After a successful save, the choice is reset to the first item and all inputs
+                ' are cleared, then the saved instruction's schedule is shown.
+                uxCancelReg_Click(Nothing, Nothing)
                 uxSiScheduleGrid.DataSource = ds.Tables(1)
                 uxSiScheduleGrid.DataBind()
+                Session("SiScheduleTable") = ds.Tables(1)
                 uxLoadStandingInst.Visible = True
 
                 MessageBox.Show("Record save successfully.", MessageBox.eMessageType.Success)
-                ' After a successful save, the choice is reset to the first item and all inputs
-                ' are cleared.
-                uxCancelReg_Click(Nothing, Nothing)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, MessageBox.eMessageType.Msg_Error)
@@ -154,7 +155,7 @@ Partial Public Class StandingInstruction
         Try
             If uxCreditAccNo.Text = String.Empty Then
                 Throw New ApplicationException("Please Enter Credit Account Number")
-            ElseIf uxDebitAccNo.Text = String.Empty Then
+            ElseIf uxDebitAccNo.SelectedIndex <= BankingConstants.IndexZero Then
                 Throw New ApplicationException("Please Enter Debit Account Number")
             ElseIf uxTrasferAmount.Text = String.Empty Then
                 Throw New ApplicationException("Please Enter Transfer Amount")
@@ -242,7 +243,7 @@ Partial Public Class StandingInstruction
             options.ConnectionInfo = New AdConnectionInfo("BankHOConnectionString")
             With options.StoredProcedureParamList
                 .Clear()
-                .Add("@p_standingInstructionId", Nothing)
+                .Add("@p_standingInstructionId", uxSiId.SelectedValue)
                 .Add("@p_CreditAccountno", uxCreditAccNo.Text)
                 .Add("@p_CreditAccountName", uxAccHolderName.Text)
                 ' Here the debit account number is taken as the first 15 characters of the item
@@ -276,7 +277,7 @@ Partial Public Class StandingInstruction
             options.ConnectionInfo = New AdConnectionInfo("BankHOConnectionString")
             With options.StoredProcedureParamList
                 .Clear()
-                .Add("@p_standingInstructionId", Nothing)
+                .Add("@p_standingInstructionId", uxSiId.SelectedValue)
                 .Add("@error", "")
             End With
 
@@ -395,8 +396,8 @@ Partial Public Class StandingInstruction
     Protected Sub uxSiScheduleGrid_PageIndexChanging(ByVal sender As Object, ByVal e As GridViewPageEventArgs)
         Try
             uxSiScheduleGrid.PageIndex = e.NewPageIndex
-            ' Paging rebinds from the table stored when an instruction was selected. Without that
-            ' table the grid binds to nothing.
+            ' Paging rebinds from the table stored when an instruction was selected or saved.
+            ' Without that table the grid binds to nothing.
             uxSiScheduleGrid.DataSource = Session("SiScheduleTable")
             uxSiScheduleGrid.DataBind()
         Catch ex As Exception

@@ -100,18 +100,17 @@ Public Class StandingInstructionPageTests
 
     <Fact>
     Public Sub SavingRefusesAnEmptyFieldOrNoChoice()
-        For Each refusal In {({"uxCreditAccNo"}, "Please Enter Credit Account Number"),
-                             ({"uxTrasferAmount"}, "Please Enter Transfer Amount"),
-                             ({"uxRemark"}, "Please Enter Remarks"),
-                             ({}, "Please Select 'What do you want to do'")}
+        For Each refusal In {("uxCreditAccNo", "", "Please Enter Credit Account Number"),
+                             ("uxDebitAccNo", "-1", "Please Enter Debit Account Number"),
+                             ("uxTrasferAmount", "", "Please Enter Transfer Amount"),
+                             ("uxRemark", "", "Please Enter Remarks"),
+                             (Nothing, Nothing, "Please Select 'What do you want to do'")}
             Dim page As New PageClient()
-            If refusal.Item1.Length > 0 Then page.Change("uxChoice", "Create New SI")
+            If refusal.Item1 IsNot Nothing Then page.Change("uxChoice", "Create New SI")
             FillNewInstruction(page)
-            For Each id In refusal.Item1
-                page.Inputs(id) = ""
-            Next
+            If refusal.Item1 IsNot Nothing Then page.Inputs(refusal.Item1) = refusal.Item2
             page.Click("uxSave")
-            Assert.Equal({refusal.Item2}, page.Alerts())
+            Assert.Equal({refusal.Item3}, page.Alerts())
         Next
     End Sub
 
