@@ -363,6 +363,9 @@ Partial Public Class StandingInstruction
 
                 uxSiScheduleGrid.DataSource = ds.Tables(1)
                 uxSiScheduleGrid.DataBind()
+                ' The grid binds only the rows of its page, so the whole schedule is searched for
+                ' an execution in process.
+                If ds.Tables(1).Select("Status = 'In Process'").Length > 0 Then ViewState("InProcess") = BankingConstants.IndexOne
                 ' Kept in session so that page changes can rebind without calling the service
                 ' again.
                 Session("SiScheduleTable") = ds.Tables(1)
@@ -377,8 +380,8 @@ Partial Public Class StandingInstruction
 
     Private Sub uxCancelSI_Click(ByVal sender As Object, ByVal e As EventArgs) Handles uxCancelSI.Click
         Try
-            ' InProcess is set to one during schedule binding when any row's status is "In
-            ' Process", and reset to zero by ClearControls.
+            ' InProcess is set to one when any row of the selected instruction's schedule has
+            ' the status "In Process", and reset to zero by ClearControls.
             If ViewState("InProcess") = 1 Then
                 Throw New Exception("SI is in Process, can not be cancel.")
             End If

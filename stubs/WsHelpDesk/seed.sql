@@ -26,7 +26,8 @@ INSERT INTO StandingInstruction (StandingInstructionId, ClientId, DebitAccountNo
     CreditAccountName, ExecutionDate, ExecutionPeriod, ExecutionFrequency, TransferAmount, Remarks,
     CreatedBy) VALUES
     (1, 501, '000000000001001', '123456789', 'Asha Rao', '2026-10-01', 4, 72, 1500.00, 'House rent', 7),
-    (2, 501, '000000000001002', '987654321', 'Ravi Menon', '2026-12-01', 8, 71, 200.00, 'Tuition fee', 7);
+    (2, 501, '000000000001002', '987654321', 'Ravi Menon', '2026-12-01', 8, 71, 200.00, 'Tuition fee', 7),
+    (3, 501, '000000000001001', '555000111', 'Kiran Shah', '2026-07-15', 7, 72, 800.00, 'Insurance premium', 7);
 
 INSERT INTO StandingInstructionSchedule (StandingInstructionId, SerialNumber, ScheduleExecutionDate,
     ExecutedFlag, CreditTransactionId, DebitTransactionId, Status) VALUES
@@ -41,4 +42,11 @@ INSERT INTO StandingInstructionSchedule (StandingInstructionId, SerialNumber, Sc
     (2, 5, '2026-12-29', FALSE, NULL, NULL, 'Pending'),
     (2, 6, '2027-01-05', FALSE, NULL, NULL, 'Pending'),
     (2, 7, '2027-01-12', FALSE, NULL, NULL, 'Pending'),
-    (2, 8, '2027-01-19', FALSE, NULL, NULL, 'Pending');
+    (2, 8, '2027-01-19', FALSE, NULL, NULL, 'Pending'),
+    (3, 1, '2026-07-15', TRUE, 50005, 60005, 'Success'),
+    (3, 2, '2026-08-15', TRUE, 50006, 60006, 'Success'),
+    (3, 3, '2026-09-15', TRUE, 50007, 60007, 'Success'),
+    (3, 4, '2026-10-15', TRUE, 50008, 60008, 'Success'),
+    (3, 5, '2026-11-15', TRUE, 50009, 60009, 'Success'),
+    (3, 6, '2026-12-15', FALSE, NULL, NULL, 'In Process'),
+    (3, 7, '2027-01-15', FALSE, NULL, NULL, 'Pending');

@@ -6,7 +6,8 @@ Imports Xunit
 ''' <summary>
 ''' The page's jobs, through the site as ./site serves it, on the seeded database: client 501
 ''' (user 7) with accounts 1001 (type 78), 1002 (type 79) and 1003 (type 80); instruction 1 with
-''' a Success and an In Process execution, instruction 2 with eight weekly executions.
+''' a Success and an In Process execution, instruction 2 with eight weekly executions, instruction 3
+''' with its sixth execution In Process.
 ''' </summary>
 Public Class StandingInstructionPageTests
     Private Shared Function Column(ByVal sql As String, ByVal ParamArray values() As Object) As List(Of String)
@@ -154,10 +155,13 @@ Public Class StandingInstructionPageTests
 
     <Fact>
     Public Sub CancellingIsRefusedWhileAnExecutionIsInProcess()
-        Dim page = CancelFromDecember20("1")
+        ' Instruction 3's execution in process is the sixth, on the schedule's second page.
+        For Each id In {"1", "3"}
+            Dim page = CancelFromDecember20(id)
 
-        Assert.Equal({"SI is in Process, can not be cancel."}, page.Alerts())
-        Assert.Empty(Column("SELECT Status FROM StandingInstructionSchedule WHERE StandingInstructionId = @p0 AND Status = @p1", 1, "Cancelled"))
+            Assert.Equal({"SI is in Process, can not be cancel."}, page.Alerts())
+            Assert.Empty(Column("SELECT Status FROM StandingInstructionSchedule WHERE StandingInstructionId = @p0 AND Status = @p1", id, "Cancelled"))
+        Next
     End Sub
 
     <Fact>
