@@ -56,12 +56,7 @@ Partial Public Class StandingInstruction
             sb = New StringBuilder()
             ds = New DataSet()
             ' Only these five CodeIds are offered as execution frequencies.
-            sb.AppendFormat("SELECT CodeId, Description FROM b_Code WHERE CodeId  IN ({0},{1},{2},{3},{4})", _
-                                Integer.Parse(CStr(1001)), _
-                                Integer.Parse(CStr(71)), _
-                                Integer.Parse(CStr(72)), _
-                                Integer.Parse(CStr(73)), _
-                                Integer.Parse(CStr(74)))
+            sb.AppendFormat("SELECT CodeId, Description FROM b_Code WHERE CodeId  IN ({0},{1},{2},{3},{4})", 1001, 71, 72, 73, 74)
             options.Query = sb.ToString()
             options.ConnectionInfo = New AdConnectionInfo("BankHOConnectionString")
             ds = AdDataAccessComponent.Select(options)
@@ -146,12 +141,6 @@ Partial Public Class StandingInstruction
     End Sub
 
     Sub ValidateStandingInstruction()
-        'Standing Instruction Properties
-        Dim options As New AdDataAccessOptions()
-        Dim error_message As String = String.Empty
-        Dim sb As New StringBuilder()
-        Dim retError As String = String.Empty
-
         Try
             If uxCreditAccNo.Text = String.Empty Then
                 Throw New ApplicationException("Please Enter Credit Account Number")
@@ -174,7 +163,6 @@ Partial Public Class StandingInstruction
     Private Sub PopulateSiSchedule(ByVal standingInstructionId As Integer)
         Try
             Dim options As New AdDataAccessOptions()
-            Dim error_message As String = String.Empty
             Dim ds As New DataSet()
 
             options.StoredProcedureParamList = New Dictionary(Of String, Object)()
@@ -208,7 +196,6 @@ Partial Public Class StandingInstruction
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
-        Finally
         End Try
 
     End Sub
@@ -232,11 +219,6 @@ Partial Public Class StandingInstruction
     Private Sub uxUpdate_Click(sender As Object, e As EventArgs) Handles uxUpdate.Click
         Try
             Dim options As New AdDataAccessOptions()
-            Dim error_message As String = String.Empty
-            Dim sb As New StringBuilder()
-            Dim retError As String = String.Empty
-            'Storing standinstion properties in object
-
 
             options.StoredProcedureParamList = New Dictionary(Of String, Object)()
             options.StoredProcedureName = "pr_hd_SaveStandingInstruction"
@@ -270,7 +252,6 @@ Partial Public Class StandingInstruction
     Private Sub uxDelete_Click(sender As Object, e As EventArgs) Handles uxDelete.Click
         Try
             Dim options As New AdDataAccessOptions()
-            Dim error_message As String = String.Empty
 
             options.StoredProcedureParamList = New Dictionary(Of String, Object)()
             options.StoredProcedureName = "pr_x_siDelete"
@@ -388,7 +369,7 @@ Partial Public Class StandingInstruction
             Dim ws As New MelleLio.WsHelpDesk.Proxy.FundTransferClient()
             ' CDate throws on an empty or unparsable stop date. The error is shown through the
             ' catch below.
-            Dim ds As DataSet = ws.SaveLoadSI("", "", "", Date.MinValue, 0, 0, 0D, uxRemark.Text, CInt(SessionHelper.LoggedInClientId), CInt(uxSiId.SelectedValue), CDate(uxStopExeDate.Text), BankingConstants.IndexThree)
+            ws.SaveLoadSI("", "", "", Date.MinValue, 0, 0, 0D, uxRemark.Text, CInt(SessionHelper.LoggedInClientId), CInt(uxSiId.SelectedValue), CDate(uxStopExeDate.Text), BankingConstants.IndexThree)
             MessageBox.Show("SI Cancel successfully.", MessageBox.eMessageType.Success)
             uxCancelReg_Click(Nothing, Nothing)
         Catch ex As Exception
@@ -426,7 +407,6 @@ Partial Public Class StandingInstruction
             hdBalance.Value = Session("AccBalanceTable").rows(indx)("Balance").ToString()
             ' The balance is kept in the hidden field. The link shows "Show Balance" until it is
             ' clicked.
-            uxShowBalance.Text = hdBalance.Value
             uxShowBalance.Text = "Show Balance"
             uxShowBalance.Visible = True
         Catch ex As Exception
@@ -488,13 +468,13 @@ Partial Public Class StandingInstruction
     Private Sub uxSiScheduleGrid_RowDataBound(sender As Object, e As GridViewRowEventArgs) Handles uxSiScheduleGrid.RowDataBound
         Try
             If e.Row.RowType = DataControlRowType.DataRow Then
-                Dim l As System.Web.UI.WebControls.Label = CType(e.Row.FindControl("uxStatus"), Label)
+                Dim statusLabel As Label = CType(e.Row.FindControl("uxStatus"), Label)
                 ' The status text is compared exactly and case-sensitively. Other values keep the
                 ' default colour.
-                If l.Text = "Success" Then
-                    DirectCast(e.Row.FindControl("uxStatus"), Label).ForeColor = System.Drawing.Color.Green
-                ElseIf l.Text = "In Process" Then
-                    DirectCast(e.Row.FindControl("uxStatus"), Label).ForeColor = System.Drawing.Color.Red
+                If statusLabel.Text = "Success" Then
+                    statusLabel.ForeColor = System.Drawing.Color.Green
+                ElseIf statusLabel.Text = "In Process" Then
+                    statusLabel.ForeColor = System.Drawing.Color.Red
                     ' This flag blocks cancellation of the selected instruction on the next
                     ' postback.
                     ViewState("InProcess") = BankingConstants.IndexOne
