@@ -18,7 +18,7 @@ Imports Utility
 Partial Public Class StandingInstruction
     Inherits System.Web.UI.Page
     Implements System.Web.SessionState.IRequiresSessionState
-#Region "MyRegion"
+#Region "Typed context properties"
     Protected ReadOnly Property Profile() As System.Web.Profile.DefaultProfile
         Get
             Return DirectCast(Context.Profile, System.Web.Profile.DefaultProfile)
@@ -81,20 +81,20 @@ Partial Public Class StandingInstruction
     ''' <remarks></remarks>
     Sub GetClientAccount()
         Try
-            Dim da As New MelleLio.WsHelpDesk.Proxy.AuthenticationClient()
+            Dim ws As New MelleLio.WsHelpDesk.Proxy.AuthenticationClient()
             ' CInt of a missing ParentLoginId session value gives 0.
-            Dim ds As DataSet = da.GetHdAccountsAndMenus(SessionHelper.User.UserId, CInt(Session("ParentLoginId")))
+            Dim ds As DataSet = ws.GetHdAccountsAndMenus(SessionHelper.User.UserId, CInt(Session("ParentLoginId")))
 
             uxDebitAccNo.Items.Clear()
             If ds.Tables("Account").Rows.Count > 0 Then
                 ' CopyToDataTable throws when no row matches the filter. The error then propagates
                 ' to the Init handler and is shown as a message.
-                Dim dtAccountDeails As DataTable = ds.Tables("Account").[Select]("AccountTypeCode = 78 OR AccountTypeCode = 79").CopyToDataTable()
+                Dim dtAccountDetails As DataTable = ds.Tables("Account").[Select]("AccountTypeCode = 78 OR AccountTypeCode = 79").CopyToDataTable()
                 ' The original "Account" table is cleared and refilled with the filtered rows, so
                 ' the table bound and stored in session contains only account types 78 and 79.
                 ds.Tables("Account").Clear()
-                ds.Tables("Account").Merge(dtAccountDeails)
-                dtAccountDeails.Dispose()
+                ds.Tables("Account").Merge(dtAccountDetails)
+                dtAccountDetails.Dispose()
 
                 uxDebitAccNo.DataSource = ds.Tables("Account")
                 uxDebitAccNo.DataTextField = "AccountNumberWithHead"
@@ -363,7 +363,7 @@ Partial Public Class StandingInstruction
         Try
             ' InProcess is set to one when any row of the selected instruction's schedule has
             ' the status "In Process", and reset to zero by ClearControls.
-            If ViewState("InProcess") = 1 Then
+            If ViewState("InProcess") = BankingConstants.IndexOne Then
                 Throw New Exception("SI is in Process, can not be cancel.")
             End If
             Dim ws As New MelleLio.WsHelpDesk.Proxy.FundTransferClient()
